@@ -5,7 +5,7 @@ Module Functions
         If Right(T, 1) = "\" Then
             T = Left(T, T.Length - 1)
         End If
-        T = Right(T, T.Length - InStrRev(T, "\"))
+        T = Right(T, T.Length - Math.Max(InStrRev(T, "\"), InStrRev(T, "/")))
         Return T
     End Function
     Public Function GetOwner() As String

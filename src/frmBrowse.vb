@@ -40,6 +40,8 @@ Public Class FrmBrowse
         For i As Integer = 0 To FName.Length - 1
             Dim node As New TreeNode
             node.Text = Functions.GetName(FName(i))
+            ' Mono lists the root's folders as "\/usr", which it then reads as a network path.
+            FName(i) = "\" & node.Text
             node.ImageIndex = 0
             node.SelectedImageIndex = 0
             Try

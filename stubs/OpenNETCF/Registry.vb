@@ -14,19 +14,20 @@ Namespace Win32
             Me.Key = Key
         End Sub
 
-        ''' <summary>Nothing when the key is missing.</summary>
+        ''' <summary>Nothing when the key is missing. A trailing "\" names the same key, as in the
+        ''' device's registry; Mono would keep it apart from the key without one.</summary>
         Public Function OpenSubKey(ByVal Name As String, ByVal Writable As Boolean) As RegistryKey
-            Dim SubKey As Microsoft.Win32.RegistryKey = Key.OpenSubKey(Name, Writable)
+            Dim SubKey As Microsoft.Win32.RegistryKey = Key.OpenSubKey(Name.TrimEnd("\"c), Writable)
             If SubKey Is Nothing Then Return Nothing
             Return New RegistryKey(SubKey)
         End Function
 
         Public Function CreateSubKey(ByVal Name As String) As RegistryKey
-            Return New RegistryKey(Key.CreateSubKey(Name))
+            Return New RegistryKey(Key.CreateSubKey(Name.TrimEnd("\"c)))
         End Function
 
         Public Function CreateSubKey(ByVal Name As String, ByVal Writable As Boolean) As RegistryKey
-            Return New RegistryKey(Key.CreateSubKey(Name, Writable))
+            Return New RegistryKey(Key.CreateSubKey(Name.TrimEnd("\"c), Writable))
         End Function
 
         Public Function GetValue(ByVal Name As String) As Object
