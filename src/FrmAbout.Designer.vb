@@ -40,8 +40,8 @@ Partial Class FrmAbout
         Me.lblName.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.lblVendor.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
         Me.lblVendor.ForeColor = System.Drawing.Color.Firebrick
-        Me.lblVendor.Location = New System.Drawing.Point(19, 100)
-        Me.lblVendor.Size = New System.Drawing.Size(203, 42)
+        Me.lblVendor.Location = New System.Drawing.Point(10, 100)
+        Me.lblVendor.Size = New System.Drawing.Size(220, 56)
         Me.lblVendor.Text = "SyrirelSoftware" & Microsoft.VisualBasic.ChrW(13) & Microsoft.VisualBasic.ChrW(10) & "Copyrights © Protected 2007" & Microsoft.VisualBasic.ChrW(13) & Microsoft.VisualBasic.ChrW(10) & "Support : support@vendor.example"
         Me.lblVendor.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.ClientSize = New System.Drawing.Size(240, 268)
