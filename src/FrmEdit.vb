@@ -134,17 +134,16 @@ Public Class FrmEdit
                          DialogResult.Yes Then
             DontPrompt = True
             Try
-                ' A failure on the file-type key is ignored so the extension key is still removed.
+                ' A failure on the file-type key is ignored so the extension key is still removed; a
+                ' file-type key that another extension also names is kept.
                 Try
-                    Registry.ClassesRoot.DeleteSubKeyTree(extPath)
+                    If Not IsShared(extPath, Me.lblExt.Text) Then Registry.ClassesRoot.DeleteSubKeyTree(extPath)
                 Catch
                 End Try
 
                 Registry.ClassesRoot.DeleteSubKeyTree(Me.lblExt.Text)
                 Relations.MainList.Items.RemoveAt(Relations.MainList.SelectedIndices(0))
-                ' If the list is now empty this throws, and the error message shows although both
-                ' keys are already deleted.
-                Relations.MainList.Items(0).Selected = True
+                If Relations.MainList.Items.Count > 0 Then Relations.MainList.Items(0).Selected = True
                 MessageBox.Show("Extension deleted .", "Delete Extension", _
                  MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 Me.Close()

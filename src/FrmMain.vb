@@ -138,7 +138,7 @@ Partial Public Class FrmMain
         If Strings.Left(NewExt, 1) <> "." Then
             NewExt = "." & NewExt
         End If
-        ' The check compares exact, case-sensitive text against the listed names.
+        ' The check ignores letter case, as the registry's key names do.
         If InList(NewExt) Then
             MessageBox.Show("An extension with this letters exist.", _
                 "New extension", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
@@ -177,7 +177,7 @@ Partial Public Class FrmMain
     Function InList(ByVal Str As String) As Boolean
         Dim Res As Boolean = False
         For i As Integer = 0 To lstExt.Items.Count - 1
-            If lstExt.Items(i).Text = Str Then
+            If LCase(lstExt.Items(i).Text) = LCase(Str) Then
                 Res = True
                 Exit For
             End If
@@ -196,17 +196,17 @@ Partial Public Class FrmMain
                 ' The default value holds the class key name that the extension points to.
                 extPath = extReg.GetValue("")
                 extReg.Close()
-                ' Delete The Key The Extension Points To, If It Exists.
+                ' Delete The Key The Extension Points To, If It Exists And No Other Extension Points To It.
                 Try
                     ' A missing class key, or an empty or absent default value, must not stop the
                     ' extension itself from being deleted.
-                    Registry.ClassesRoot.DeleteSubKeyTree(extPath)
+                    If Not IsShared(extPath, NName) Then Registry.ClassesRoot.DeleteSubKeyTree(extPath)
                 Catch
                 End Try
                 ' Now Delete The Extension.
                 Registry.ClassesRoot.DeleteSubKeyTree(NName)
                 Relations.MainList.Items.RemoveAt(Relations.MainList.SelectedIndices(0))
-                Relations.MainList.Items(0).Selected = True
+                If Relations.MainList.Items.Count > 0 Then Relations.MainList.Items(0).Selected = True
                 MessageBox.Show("Extension deleted .", _
                     "Delete Extension", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Catch

@@ -48,6 +48,19 @@ Module Functions
         End Try
     End Function
 
+    ''' <summary>True when an extension key other than Ext also names ClassName as its class key.</summary>
+    Public Function IsShared(ByVal ClassName As String, ByVal Ext As String) As Boolean
+        For Each Name As String In OpenNETCF.Win32.Registry.ClassesRoot.GetSubKeyNames()
+            If Strings.Left(Name, 1) = "." And LCase(Name) <> LCase(Ext) Then
+                Dim Reg As OpenNETCF.Win32.RegistryKey = OpenNETCF.Win32.Registry.ClassesRoot.OpenSubKey(Name, False)
+                Dim Target As String = CStr(Reg.GetValue("", ""))
+                Reg.Close()
+                If LCase(Target) = LCase(ClassName) Then Return True
+            End If
+        Next
+        Return False
+    End Function
+
     Public Function GetIcon(ByVal Ext As String) As Integer
         Dim VExt As String = Ext.ToLower
         Select Case VExt

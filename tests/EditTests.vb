@@ -156,4 +156,19 @@ Public Class EditTests
         Assert.Equal({"Are you sure?", "Are you sure?", "Extension deleted .", "Are you sure you want to delete it?", "Extension deleted ."}, Shown.Skip(1))
         Assert.Equal({".xyz"}, Win32.Registry.ClassesRoot.GetSubKeyNames())
     End Sub
+
+    <Fact>
+    Public Sub DeleteKeepsAClassKeyThatAnotherExtensionStillNames()
+        Run(Sub()
+                Win32.Registry.ClassesRoot.CreateSubKey(".text").SetValue("", "TXTFILE")
+                Win32.Registry.ClassesRoot.CreateSubKey(".jpe").SetValue("", "jpgfile")
+                Dim Main As FrmMain = Start(Press("OK"), Press("Yes"), Press("OK"))
+                Pick(Main, ".txt")
+                Main.mnuDelete.PerformClick()
+                Pick(Main, ".jpg")
+                Reply(Sub(F) CType(F, FrmEdit).Button2.PerformClick(), Press("Yes"), Press("OK"))
+                Main.mnuEdit.PerformClick()
+            End Sub)
+        Assert.Equal({".jpe", ".text", ".xyz", "jpgfile", "txtfile"}, Win32.Registry.ClassesRoot.GetSubKeyNames().OrderBy(Function(N) N))
+    End Sub
 End Class

@@ -78,11 +78,11 @@ Public Class MoreTests
     End Sub
 
     <Fact>
-    Public Sub InListMatchesExactCaseOnly()
+    Public Sub InListMatchesAnyCase()
         Run(Sub()
                 Dim Main As FrmMain = Start(Press("OK"))
                 Assert.True(Main.InList(".txt"))
-                Assert.False(Main.InList(".TXT"))
+                Assert.True(Main.InList(".TXT"))
                 Assert.False(Main.InList("txt"))
             End Sub)
     End Sub
