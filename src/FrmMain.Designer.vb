@@ -80,6 +80,7 @@ Partial Public Class FrmMain
         Me.lstExt.ForeColor = System.Drawing.Color.Brown
         Me.lstExt.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
         Me.lstExt.Location = New System.Drawing.Point(4, 31)
+        Me.lstExt.MultiSelect = False
         Me.lstExt.Size = New System.Drawing.Size(233, 208)
         Me.lstExt.SmallImageList = Me.imgIcons
         Me.lstExt.View = System.Windows.Forms.View.Details

@@ -25,8 +25,9 @@ Public Class MoreTests
                                       Opened = CType(F, FrmEdit).lblExt.Text
                                       CType(F, FrmEdit).MenuItem1.PerformClick()
                                   End Sub)
+                Pick(Main, ".jpg")
                 Main.MenuItem8.PerformClick()
-                Assert.Equal(".txt", Main.lstExt.SelectedItems(0).Text)
+                Assert.Equal({".txt"}, Main.lstExt.SelectedItems.Cast(Of ListViewItem)().Select(Function(I) I.Text))
                 Reply(Type("zip"), Press("OK"), Type(""), Sub(F) CType(F, FrmInput).MenuItem1.PerformClick())
                 Main.MenuItem8.PerformClick()
                 Main.MenuItem8.PerformClick()
