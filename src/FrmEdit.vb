@@ -186,13 +186,13 @@ Public Class FrmEdit
 
     Private Sub txtIcon_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIcon.KeyPress
         ' Enter in the box acts as Ok.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             Me.Button4_Click(Nothing, Nothing)
         End If
     End Sub
 
     Private Sub txtProg_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtProg.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             Me.Button5_Click(Nothing, Nothing)
         End If
     End Sub

@@ -31,8 +31,8 @@ Public Class FrmInput
         Me.txtInput.Focus()
     End Sub
     Private Sub txtInput_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput.KeyPress
-        ' Enter (character 13) acts like OK.
-        If e.KeyChar = Chr(13) Then
+        ' Enter acts like OK.
+        If e.KeyChar = ControlChars.Cr Then
             MenuItem2_Click(Nothing, Nothing)
         End If
     End Sub

@@ -130,7 +130,7 @@ Partial Public Class FrmMain
             Exit Sub
         End If
         Dim frmI As New FrmInput
-        frmI.LoadForm("Type the new extension letters:" & Chr(13) & Chr(10) & "For Examble : .jpg", "")
+        frmI.LoadForm("Type the new extension letters:" & ControlChars.CrLf & "For Examble : .jpg", "")
         frmI.ShowDialog()
         Dim NewExt As String = Results
         If NewExt = "" Then Exit Sub
