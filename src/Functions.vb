@@ -62,8 +62,7 @@ Module Functions
     End Function
 
     Public Function GetIcon(ByVal Ext As String) As Integer
-        Dim VExt As String = Ext.ToLower
-        Select Case VExt
+        Select Case Ext.ToLower
             Case ".jpg", ".jpeg", ".bmp", ".psd", ".gif", ".tif", ".png", ".2bp", ".thm"
                 Return 1
             Case ".wmv", ".asx", ".avi", ".rm", ".ram", ".3gp", ".mp4", ".mov", ".mp2", ".asf", ".wm", ".mpg", ".mpeg", ".fla", ".swf"
