@@ -190,9 +190,9 @@ Partial Public Class FrmMain
         If MessageBox.Show("Are you sure?", "Delete Extension", _
         MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
             Try
-                Dim NName As String = lstExt.Items(lstExt.SelectedIndices(0)).Text
+                Dim ExtName As String = lstExt.Items(lstExt.SelectedIndices(0)).Text
                 ' Open The Extension Key To Know The Path.
-                Dim extReg As RegistryKey = Registry.ClassesRoot.OpenSubKey(NName, False)
+                Dim extReg As RegistryKey = Registry.ClassesRoot.OpenSubKey(ExtName, False)
                 ' The default value holds the class key name that the extension points to.
                 extPath = extReg.GetValue("")
                 extReg.Close()
@@ -200,11 +200,11 @@ Partial Public Class FrmMain
                 Try
                     ' A missing class key, or an empty or absent default value, must not stop the
                     ' extension itself from being deleted.
-                    If Not IsShared(extPath, NName) Then Registry.ClassesRoot.DeleteSubKeyTree(extPath)
+                    If Not IsShared(extPath, ExtName) Then Registry.ClassesRoot.DeleteSubKeyTree(extPath)
                 Catch
                 End Try
                 ' Now Delete The Extension.
-                Registry.ClassesRoot.DeleteSubKeyTree(NName)
+                Registry.ClassesRoot.DeleteSubKeyTree(ExtName)
                 Relations.MainList.Items.RemoveAt(Relations.MainList.SelectedIndices(0))
                 If Relations.MainList.Items.Count > 0 Then Relations.MainList.Items(0).Selected = True
                 MessageBox.Show("Extension deleted .", _
